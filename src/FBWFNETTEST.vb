@@ -14,20 +14,14 @@ Public Class FBWFNETTEST
     End Sub
 
     Private Sub btnEnable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnable.Click
-        Dim temp As String
-
-        temp = FBWFAPI.FBWFEnable(Nothing)
-        Me.txtResult.Text = temp
+        Me.txtResult.Text = FBWFAPI.FBWFEnable(Nothing)
         ' The refresh runs after the action's result is shown, so a status read error replaces
         ' that result in txtResult.
         FBWFStatusUpdate()
     End Sub
 
     Private Sub btnDisable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisable.Click
-        Dim temp As String
-
-        temp = FBWFAPI.FBWFDisable(Nothing)
-        Me.txtResult.Text = temp
+        Me.txtResult.Text = FBWFAPI.FBWFDisable(Nothing)
         FBWFStatusUpdate()
     End Sub
 
@@ -36,12 +30,9 @@ Public Class FBWFNETTEST
     ''' stays in txtResult.
     ''' </summary>
     Public Sub FBWFStatusUpdate()
-        Dim temp As String
-
-        temp = FBWFAPI.FBWFStatus(Nothing)
         ' Each status is two characters. The first is the state now and the second is the state
         ' after the next restart. For example, "01" means off now and on after restart.
-        Select Case temp
+        Select Case FBWFAPI.FBWFStatus(Nothing)
             Case "00"
                 Me.txtCurrentState.Text = "Disabled"
                 Me.txtNextState.Text = "Disabled"
@@ -59,8 +50,7 @@ Public Class FBWFNETTEST
             Case "Error"
                 Me.txtResult.Text = "Error getting FBWF Status"
         End Select
-        temp = FBWFAPI.FBWFCacheStatus(Nothing)
-        Select Case temp
+        Select Case FBWFAPI.FBWFCacheStatus(Nothing)
             Case "00"
                 Me.txtCacheStatus.Text = "Disabled"
                 Me.txtCachenextStatus.Text = "Disabled"
@@ -76,8 +66,7 @@ Public Class FBWFNETTEST
             Case "Error"
                 Me.txtResult.Text = "Error getting FBWF Cache Status"
         End Select
-        temp = FBWFAPI.FBWFCompressionStatus(Nothing)
-        Select Case temp
+        Select Case FBWFAPI.FBWFCompressionStatus(Nothing)
             Case "00"
                 Me.txtCompressionStatus.Text = "Disabled"
                 Me.txtCompressionNextStatus.Text = "Disabled"
@@ -96,34 +85,22 @@ Public Class FBWFNETTEST
     End Sub
 
     Private Sub btnEnableCacheCompression_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnableCacheCompression.Click
-        Dim temp As String
-
-        temp = FBWFAPI.FBWFEnableCompression(Nothing)
-        Me.txtResult.Text = temp
+        Me.txtResult.Text = FBWFAPI.FBWFEnableCompression(Nothing)
         FBWFStatusUpdate()
     End Sub
 
     Private Sub btnDisableCacheCompression_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisableCacheCompression.Click
-        Dim temp As String
-
-        temp = FBWFAPI.FBWFDisableCompression(Nothing)
-        Me.txtResult.Text = temp
+        Me.txtResult.Text = FBWFAPI.FBWFDisableCompression(Nothing)
         FBWFStatusUpdate()
     End Sub
 
     Private Sub btnEnableCache_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnableCache.Click
-        Dim temp As String
-
-        temp = FBWFAPI.FBWFEnableCache(Nothing)
-        Me.txtResult.Text = temp
+        Me.txtResult.Text = FBWFAPI.FBWFEnableCache(Nothing)
         FBWFStatusUpdate()
     End Sub
 
     Private Sub btnDisableCache_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisableCache.Click
-        Dim temp As String
-
-        temp = FBWFAPI.FBWFDisableCache(Nothing)
-        Me.txtResult.Text = temp
+        Me.txtResult.Text = FBWFAPI.FBWFDisableCache(Nothing)
         FBWFStatusUpdate()
     End Sub
 End Class
